@@ -19,6 +19,7 @@ namespace MapHost
         public MapHost()
         {
             Text = "Map host";
+            ClientSize = new System.Drawing.Size(640, 400);
             MenuBar.Items.Add("Save project", null, (s, e) => SaveProject());
             for (int i = 1; i <= 3; i++) Status.Panels.Add("Host panel " + i);
             Controls.Add(Status);
