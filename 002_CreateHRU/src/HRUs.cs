@@ -48,9 +48,10 @@ namespace CreateHRU
                     // Longitude degrees shrink with latitude, so they are scaled by its cosine.
                     double dx = (station.lon - basin.lon) * Math.Cos(basin.lat * Math.PI / 180);
                     double dy = station.lat - basin.lat;
-                    if (dx * dx + dy * dy < nearest)
+                    double distance = dx * dx + dy * dy;
+                    if (distance < nearest)
                     {
-                        nearest = dx * dx + dy * dy;
+                        nearest = distance;
                         basin.station = station;
                     }
                 }
