@@ -82,6 +82,8 @@ public class DbUtilsTests : IDisposable
     {
         mwSWATDbUtils.OpenDb(g);
         mwSWATDbUtils.MakeTable(g, "t", "(A INTEGER, B TEXT)", "A", true);
+        // A second table indexed on the same column gets its own index, as on Jet.
+        mwSWATDbUtils.MakeTable(g, "u", "(A INTEGER)", "A", true);
         mwSWATDbUtils.InsertInTable(g, "t", "(1, 'x')");
         mwSWATDbUtils.InsertFieldsInTable(g, "t", "(B, A)", "('y', 2)");
         mwSWATDbUtils.InsertInTable(g, "t", "(3, 'z')");

@@ -34,8 +34,12 @@ namespace System.Data.OleDb
 
         public OleDbCommand(string commandText, OleDbConnection connection)
         {
-            // Jet's "DELETE * FROM" is SQLite's "DELETE FROM"; the rest of the Jet SQL used runs as it is.
-            command = new SqliteCommand(Regex.Replace(commandText, @"^\s*DELETE\s+\*\s+FROM\b", "DELETE FROM", RegexOptions.IgnoreCase), connection.connection);
+            // Jet's "DELETE * FROM" is SQLite's "DELETE FROM", and as Jet's index names belong to their
+            // table, unlike SQLite's, an index gets the table's name before its own; the rest of the
+            // Jet SQL used runs as it is.
+            commandText = Regex.Replace(commandText, @"^\s*DELETE\s+\*\s+FROM\b", "DELETE FROM", RegexOptions.IgnoreCase);
+            commandText = Regex.Replace(commandText, @"^(\s*CREATE\s+(?:UNIQUE\s+)?INDEX\s+)(\w+)(\s+ON\s+)(\w+)", "$1$4_$2$3$4", RegexOptions.IgnoreCase);
+            command = new SqliteCommand(commandText, connection.connection);
             Parameters = new OleDbParameterCollection(command);
         }
 
