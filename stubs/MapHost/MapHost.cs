@@ -31,6 +31,13 @@ namespace MapHost
         /// <summary>Loads and initialises each public IPlugin type of the DLL, printing a line for each.</summary>
         public void LoadPlugins(string dll)
         {
+            // As a host that loads plug-ins from their own folder, it finds their own assemblies there.
+            string folder = Path.GetDirectoryName(Path.GetFullPath(dll));
+            AppDomain.CurrentDomain.AssemblyResolve += (s, e) =>
+            {
+                string file = Path.Combine(folder, new AssemblyName(e.Name).Name + ".dll");
+                return File.Exists(file) ? Assembly.LoadFrom(file) : null;
+            };
             foreach (Type type in Assembly.LoadFrom(dll).GetExportedTypes())
             {
                 if (type.IsAbstract || !typeof(IPlugin).IsAssignableFrom(type)) continue;
