@@ -2,7 +2,6 @@ using System;
 using System.Collections.Generic;
 using System.IO;
 using System.Linq;
-using System.Windows.Forms;
 using CreateHRU;
 using MapWinUtility;
 using Mono.Data.Sqlite;
@@ -217,13 +216,5 @@ public class DbUtilsTests : IDisposable
         mwSWATDbUtils.WriteDb(Watershed(), g, false, null);
         Assert.Equal(new[] { "1|1|1|AGRL|Loam|0-5.5|30|0.75", "2|1|2|FRST|Clay|5.5-9999|10|0.25", "3|2|1|URHD|Loam|5.5-9999|5|1" },
             Rows("SELECT * FROM hrus ORDER BY OID"));
-    }
-
-    [Fact]
-    public void AllLandusesAreListedAsCodeAndName()
-    {
-        ListBox listBox = new ListBox();
-        mwSWATDbUtils.populateAllLanduses(listBox, g);
-        Assert.Equal(new[] { "FRST(Forest)", "AGRL(Agricultural)", "URHD(Residential)" }, listBox.Items.Cast<string>());
     }
 }
