@@ -36,6 +36,12 @@ Public Partial Class frmLUs
     ''' </summary>
     Private Sub OKButtonClick(ByVal sender As Object, ByVal e As EventArgs)
         'user has chosen a landuse so close form
+        DialogResult = DialogResult.OK
         Close()
+    End Sub
+
+    Private Sub FrmLUsFormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
+        ' closing other than by OK, as with the title bar's X, cancels like the cancel button
+        If DialogResult <> DialogResult.OK Then mPublics.nextLanduse = ""
     End Sub
 End Class

@@ -115,5 +115,16 @@ Public Class PluginTests
         CType(chooser.Controls("button1"), Button).PerformClick()
         Assert.Equal("", mPublics.nextLanduse)
         Assert.False(chooser.Visible)
+        ' Closing the window other than by OK, as with its title bar's X, is a cancel too.
+        chooser = New frmLUs(globals, Nothing)
+        chooser.Show()
+        CType(chooser.Controls("listBox1"), ListBox).SelectedIndex = 1
+        chooser.Close()
+        Assert.Equal("", mPublics.nextLanduse)
+        chooser = New frmLUs(globals, Nothing)
+        chooser.Show()
+        CType(chooser.Controls("listBox1"), ListBox).SelectedIndex = 0
+        CType(chooser.Controls("OKButton"), Button).PerformClick()
+        Assert.Equal("AGRL", mPublics.nextLanduse)
     End Sub
 End Class

@@ -101,7 +101,7 @@ namespace CreateHRU
         private static void DbError(mwSWATGlobals globals, string command, string msg, bool isRef)
         {
             //Set up a logger to catch database errors
-            string errorLog = Path.GetDirectoryName(globals.dbPath) + "\\dberrors.txt";
+            string errorLog = Path.Combine(Path.GetDirectoryName(globals.dbPath), "dberrors.txt");
             // Only the first error starts the log file, beside the project database; later errors
             // reuse whatever file the logger already writes to, even if it is elsewhere.
             if (string.IsNullOrEmpty(MapWinUtility.Logger.FileName)) MapWinUtility.Logger.StartToFile(errorLog, false, false, false);

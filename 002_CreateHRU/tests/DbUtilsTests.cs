@@ -114,6 +114,16 @@ public class DbUtilsTests : IDisposable
         Assert.StartsWith("Database command INSERT INTO missing VALUES (1) generated exception: ", log[0]);
         Assert.Contains(log, line => line.StartsWith("Database command DELETE * FROM LUExempt WHERE  generated exception"));
         Assert.False(Logger.DisplayMessageBoxes);
+        // A project database named without a folder logs beside it too.
+        Logger.FileName = "";
+        string cwd = Environment.CurrentDirectory;
+        Environment.CurrentDirectory = dir;
+        g.dbPath = "project.mdb";
+        mwSWATDbUtils.OpenDb(g);
+        mwSWATDbUtils.InsertInTable(g, "missing", "(2)");
+        mwSWATDbUtils.CloseDb(g);
+        Environment.CurrentDirectory = cwd;
+        Assert.Contains(File.ReadAllLines(Path.Combine(dir, "dberrors.txt")), line => line.StartsWith("Database command INSERT INTO missing VALUES (2)"));
     }
 
     [Fact]
