@@ -286,8 +286,7 @@ namespace CreateHRU
             OleDbCommand dbCommand = new OleDbCommand(command, connection);
             // The reader holds the connection busy until it is closed, so the caller must close it
             // before the next command or closing the connection.
-            OleDbDataReader dbDataReader = dbCommand.ExecuteReader();
-            return dbDataReader;
+            return dbCommand.ExecuteReader();
         }
 
         /// <summary>
@@ -415,8 +414,7 @@ namespace CreateHRU
             // A table missing from the cached names counts as 0 without a query, so it reads the
             // same as an empty table.
             if (!globals.tableExists(table)) return 0;
-            string where = "";
-            OleDbDataReader dReader = mwSWATDbUtils.SelectFromTable(globals, table, "Count(*)", "", where);
+            OleDbDataReader dReader = SelectFromTable(globals, table, "Count(*)", "", "");
             dReader.Read();
             // GetInt32 assumes the provider returns Count(*) as a 32-bit integer; another type
             // would throw a cast error.
@@ -679,11 +677,10 @@ namespace CreateHRU
         public static void PopulateTableNames(mwSWATGlobals globals)
         {
             if (globals == null) throw new ArgumentNullException("globals");
-            DataTable schemaTable = null;
             // The fourth restriction is the table type, so only user tables are returned; views
             // and system tables are left out.
             string[] restrictions = { null, null, null, "Table" };
-            schemaTable = globals.dbConnection.GetSchema("Tables", restrictions);
+            DataTable schemaTable = globals.dbConnection.GetSchema("Tables", restrictions);
             globals.populateTableNames(schemaTable);
         }
         /// <summary>
@@ -696,8 +693,7 @@ namespace CreateHRU
             string[] restrictions = { null, null, null, "Table" };
             // reference database
             OpenRefDb(globals);
-            DataTable schemaTableRef = null;
-            schemaTableRef = globals.refDbConnection.GetSchema("Tables", restrictions);
+            DataTable schemaTableRef = globals.refDbConnection.GetSchema("Tables", restrictions);
             globals.populateRefWgenTableNames(schemaTableRef);
             // The reference database is closed before the weather database is opened, so the two
             // are never open together here.
@@ -706,8 +702,7 @@ namespace CreateHRU
             bool weatherExists = OpenWeatherDb(globals);
             if (weatherExists)
             {
-                DataTable schemaTableWeather = null;
-                schemaTableWeather = globals.weatherDbConnection.GetSchema("Tables", restrictions);
+                DataTable schemaTableWeather = globals.weatherDbConnection.GetSchema("Tables", restrictions);
                 globals.populateWeatherTableNames(schemaTableWeather);
                 CloseWeatherDb(globals);
             }
