@@ -554,17 +554,17 @@ namespace CreateHRU
                     string sublu = mwSWATUtils.readFieldAsString(dReader, 1);
                     // Percent is stored as it was read, with no scaling or check that a landuse's
                     // splits add up to 100.
-                    double frac = mwSWATUtils.readFieldAsDouble(dReader, 2);
+                    double percent = mwSWATUtils.readFieldAsDouble(dReader, 2);
                     // Rows for the same landuse are grouped into one splits object, so a landuse
                     // with three sub-landuse rows gives one entry with three splits.
                     if (globals.splitLanduses.ContainsKey(luse))
                     {
-                        globals.splitLanduses[luse].addSplit(sublu, frac);
+                        globals.splitLanduses[luse].addSplit(sublu, percent);
                     }
                     else
                     {
                         splits split = new splits();
-                        split.addSplit(sublu, frac);
+                        split.addSplit(sublu, percent);
                         globals.splitLanduses.Add(luse, split);
                     }
                 }
