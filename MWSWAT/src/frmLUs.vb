@@ -1,4 +1,4 @@
-Imports System.Windows.forms
+Imports System.Windows.Forms
 Public Partial Class frmLUs
     'form to display list of landuses
     Private hruGlobals As CreateHRU.mwSWATGlobals
